@@ -54,7 +54,7 @@ Module GeneralModule
                       ByVal decMonthlyTotal As Decimal)
         ' Every call writes the same six values to the labels of both forms, so both forms must
         ' keep these label names.
-        With frmIndividaulForm
+        With frmIndividualForm
             .lblSubtotal.Text = decPhoneCharge.ToString("c")
             .lblTax.Text = decTax.ToString("c")
             .lblPhoneTotal.Text = decPhoneTotal.ToString("c")

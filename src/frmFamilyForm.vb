@@ -1,5 +1,5 @@
 Public Class frmFamilyForm
-    Inherits frmIndividaulForm
+    Inherits frmIndividualForm
 
     Friend txtPhones As New TextBox
 

@@ -10,7 +10,7 @@ Public Class frmMain
     End Sub
 
     Private Sub btnIndividual_Click(ByVal sender As Object, ByVal e As EventArgs) Handles btnIndividual.Click
-        frmIndividaulForm.ShowDialog()
+        frmIndividualForm.ShowDialog()
     End Sub
 
     Private Sub btnFamily_Click(ByVal sender As Object, ByVal e As EventArgs) Handles btnFamily.Click

@@ -1,5 +1,5 @@
 Public Class PlanTests
-    Private Shared Function Calculated(ByVal frmPlan As WindowsApplication1.frmIndividaulForm) As String
+    Private Shared Function Calculated(ByVal frmPlan As WindowsApplication1.frmIndividualForm) As String
         Threading.Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo("en-US")
         With frmPlan
             .Show()
@@ -10,7 +10,7 @@ Public Class PlanTests
 
     <Fact>
     Public Sub IndividualPlanPricesOnePhone()
-        Dim frmPlan = MyProject.Forms.frmIndividaulForm
+        Dim frmPlan = MyProject.Forms.frmIndividualForm
         frmPlan.cboPhone.SelectedIndex = 1
         frmPlan.chkEmail.Checked = True
         Assert.Equal("$49.95 $3.00 $52.95 $25.00 $45.00 $122.95", Calculated(frmPlan))

@@ -1,4 +1,4 @@
-Public Class frmIndividaulForm
+Public Class frmIndividualForm
     Inherits Form
 
     Friend cboPackage, cboPhone As New ComboBox With {.DropDownStyle = ComboBoxStyle.DropDownList}
