@@ -59,7 +59,7 @@ Module GeneralModule
             .lblTax.Text = decTax.ToString("c")
             .lblPhoneTotal.Text = decPhoneTotal.ToString("c")
             .lblOptions.Text = decOptionsTotal.ToString("c")
-            .lblPhoneCharge.Text = decMonthlyRate.ToString("c")
+            .lblMonthlyRate.Text = decMonthlyRate.ToString("c")
             .lblTotalCharge.Text = decMonthlyTotal.ToString("c")
         End With
         With frmFamilyForm
@@ -67,7 +67,7 @@ Module GeneralModule
             .lblTax.Text = decTax.ToString("c")
             .lblPhoneTotal.Text = decPhoneTotal.ToString("c")
             .lblOptions.Text = decOptionsTotal.ToString("c")
-            .lblPhoneCharge.Text = decMonthlyRate.ToString("c")
+            .lblMonthlyRate.Text = decMonthlyRate.ToString("c")
             .lblTotalCharge.Text = decMonthlyTotal.ToString("c")
         End With
     End Sub

@@ -5,7 +5,7 @@ Public Class frmIndividualForm
     Friend chkEmail As New CheckBox With {.Text = "E-mail"}
     Friend chkTextMessage As New CheckBox With {.Text = "Text messaging", .Width = 120}
     Friend WithEvents btnCalculate As New Button With {.Text = "Calculate"}
-    Friend lblSubtotal, lblTax, lblPhoneTotal, lblOptions, lblPhoneCharge, lblTotalCharge As New Label
+    Friend lblSubtotal, lblTax, lblPhoneTotal, lblOptions, lblMonthlyRate, lblTotalCharge As New Label
     Private intRow As Integer = 8
 
     Public Sub New()
@@ -24,7 +24,7 @@ Public Class frmIndividualForm
         AddRow("Tax", lblTax)
         AddRow("Phone total", lblPhoneTotal)
         AddRow("Options", lblOptions)
-        AddRow("Monthly package", lblPhoneCharge)
+        AddRow("Monthly package", lblMonthlyRate)
         AddRow("Total", lblTotalCharge)
     End Sub
 

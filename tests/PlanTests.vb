@@ -4,7 +4,7 @@ Public Class PlanTests
         With frmPlan
             .Show()
             .btnCalculate.PerformClick()
-            Return String.Join(" ", .lblSubtotal.Text, .lblTax.Text, .lblPhoneTotal.Text, .lblOptions.Text, .lblPhoneCharge.Text, .lblTotalCharge.Text)
+            Return String.Join(" ", .lblSubtotal.Text, .lblTax.Text, .lblPhoneTotal.Text, .lblOptions.Text, .lblMonthlyRate.Text, .lblTotalCharge.Text)
         End With
     End Function
 
